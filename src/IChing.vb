@@ -159,7 +159,9 @@ Public Class IChing
                 result = 24
             Case "011000"
                 result = 25
-            Case "011110" 'Skip the Transformative Hexagram Set
+            Case "000110"
+                result = 26
+            Case "011110"
                 result = 27
             Case "100001"
                 result = 28

@@ -186,7 +186,6 @@ Partial Class MasterApp
         Me.Button6.TabIndex = 5
         Me.Button6.Text = "I-Ching"
         Me.Button6.UseVisualStyleBackColor = True
-        Me.Button6.Visible = False
         '
         'Button5
         '

@@ -84,6 +84,7 @@ Public Class MasterApp
                     cboBaudRate.Enabled = False
                     cmdConnect.Text = "&Disconnect"
                 Catch ex As Exception
+                    cmdConnect.Text = "&Connect"
                     MsgBox(String.Format("Unable to open Serial COM Port: {0}", SerialPortMaster.PortName), vbExclamation, "Error")
                 End Try
                 cmdConnect.Enabled = True
@@ -222,6 +223,12 @@ Public Class MasterApp
             Tally.InputFromMasterComPort(readBuffer, rawBuffer)
         Catch ex As Exception
             MsgBox("Caught Error:" & vbNewLine & vbNewLine & "Tally" & vbNewLine & ex.Source & vbNewLine & ex.Message)
+        End Try
+
+        Try
+            IChing.InputFromMasterComPort(readBuffer)
+        Catch ex As Exception
+            MsgBox("Caught Error:" & vbNewLine & vbNewLine & "I-Ching" & vbNewLine & ex.Source & vbNewLine & ex.Message)
         End Try
     End Sub
 
