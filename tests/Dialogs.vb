@@ -9,22 +9,23 @@ Friend Module Dialogs
     Function Answer(action As Action, Optional reply As String = Nothing, Optional fileNames As String() = Nothing) As List(Of String)
         Dim messages As New List(Of String)
         Dim names As New Queue(Of String)(If(fileNames, {}))
+        Dim seen As New HashSet(Of Form)
         Dim answered As New HashSet(Of Form)
-        Dim timer As New Timer With {.Interval = 50}
+        Dim timer As New Timer With {.Interval = 100}
         AddHandler timer.Tick,
             Sub()
-                For Each dialog In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal AndAlso f.Visible AndAlso answered.Add(f)).ToArray()
-                    Dim kind = dialog.GetType().Name
+                ' A dialog is answered on the tick after the one that first sees it, once it is ready.
+                For Each dialog In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal AndAlso Not seen.Add(f) AndAlso answered.Add(f)).ToArray()
                     Dim buttons = dialog.Controls.OfType(Of Button)()
-                    If kind = "MessageBoxForm" Then
+                    If dialog.GetType().Name = "MessageBoxForm" Then
                         messages.Add(CStr(dialog.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dialog)))
                     ElseIf dialog.Text = "Color" Then
                         Dim baseColors = dialog.Controls.Cast(Of Control)().First(Function(c) c.GetType().Name = "BaseColorControl")
-                        GetType(Control).GetMethod("OnMouseDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(baseColors.Controls(3), {New MouseEventArgs(MouseButtons.Left, 1, 2, 2, 0)})
+                        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(baseColors.Controls(3), {EventArgs.Empty})
                         buttons.First(Function(b) b.Text = "OK").PerformClick()
                         Continue For
                     ElseIf names.Count > 0 Then
-                        dialog.Controls.OfType(Of ComboBox)().Last().Text = names.Dequeue()
+                        dialog.Controls.OfType(Of ComboBox)().Last(Function(c) c.GetType() Is GetType(ComboBox)).Text = names.Dequeue()
                     End If
                     If reply Is Nothing Then
                         dialog.AcceptButton.PerformClick()

@@ -1,5 +1,8 @@
 Imports System.Threading
 
+' The tests share one UI thread, where a test waiting for a timer would run another's body.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
 ''' Runs test code on one UI thread with a message loop, as the program runs: the default form
 ''' instances (My.Forms) belong to the thread that creates them.
