@@ -66,7 +66,7 @@ Public Class ESPGameTests
                        Dim top = CInt(range.Text.Substring(4))
                        directions.AddRange({0, top \ 2, top \ 2 + 1, top, top + 1}.Select(Function(n) CStr(game.InputToDirection(n))))
                    Next
-                   Assert.All(directions.Select(Function(d, i) d = {"NA", "DOWN", "UP", "UP", "NA"}(i Mod 5)), Sub(ok) Assert.True(ok, String.Join(",", directions)))
+                   Assert.Equal(Enumerable.Repeat({"NA", "DOWN", "UP", "UP", "NA"}, 5).SelectMany(Function(d) d), directions)
                End Sub)
     End Sub
 End Class
