@@ -96,9 +96,11 @@ Public Class ColorScreen
         currentList = New List(Of Color)
         currentList.AddRange(colorList)
         ' A reversed copy is appended, doubling the list, so it ends in the same colors it starts
-        ' with, in mirror order.
+        ' with, in mirror order. The first color is added once more, so the number 256 has an
+        ' entry too.
         currentList.Reverse()
         colorList.AddRange(currentList)
+        colorList.Add(colorList(0))
         ' Entries 1 to 6 get fixed, clearly different colors so the small ranges (1 - 2, 1 - 4)
         ' are easy to tell apart. Entry 0 is left as it was built.
         Me.colorList(1) = Color.Black
@@ -121,6 +123,10 @@ Public Class ColorScreen
             End If
             SerialPort1.DiscardInBuffer()
             SerialPort1.Close()
+            ' The form may be shown again, so it is left disconnected.
+            ComOpen = False
+            btnConnect.Enabled = True
+            btnDisconnect.Enabled = False
         End If
 
         ' Only a close by the user is cancelled and the form hidden, keeping the bitmap and
@@ -188,7 +194,12 @@ Public Class ColorScreen
         SerialPort1.Parity = IO.Ports.Parity.None
         SerialPort1.StopBits = IO.Ports.StopBits.One
         SerialPort1.DataBits = 8
-        SerialPort1.Open()
+        Try
+            SerialPort1.Open()
+        Catch ex As Exception
+            MsgBox(String.Format("Unable to open Serial COM Port: {0}", SerialPort1.PortName), MsgBoxStyle.Exclamation, "Error")
+            Exit Sub
+        End Try
         btnConnect.Enabled = False
         btnDisconnect.Enabled = True
 
@@ -226,15 +237,20 @@ Public Class ColorScreen
             Bytenumber = SerialPort1.BytesToRead
             Dim contBytes(Bytenumber - 1) As Byte
             SerialPort1.Read(contBytes, 0, Bytenumber)
-            ' Each byte becomes its decimal text and the texts are joined. Example: one byte 200
-            ' gives "200", but bytes 1 and 2 arriving together give "12".
-            readBuffer = BufferToString(contBytes)
+            ' Each byte is one number, so bytes 1 and 2 arriving together give "1" and then "2".
+            For Each contByte As Byte In contBytes
+                Dim number As String = BufferToString({contByte})
 
-            If started Then
-                ' DataReceived runs on a worker thread, so DoUpdate is queued to the UI thread,
-                ' where pb1 and bmp are touched.
-                Me.BeginInvoke(New EventHandler(AddressOf DoUpdate))
-            End If
+                If started Then
+                    ' DataReceived runs on a worker thread, so DoUpdate is queued to the UI thread,
+                    ' where pb1 and bmp are touched. The number goes with it, so a later read
+                    ' cannot overwrite it before it is plotted.
+                    Me.BeginInvoke(Sub()
+                                       readBuffer = number
+                                       DoUpdate(Nothing, Nothing)
+                                   End Sub)
+                End If
+            Next
 
         End If
 
@@ -325,15 +341,21 @@ Public Class ColorScreen
     '======================================================================
     Private Sub btnStart_Click(sender As Object, e As EventArgs) Handles btnStart.Click
         If btnStart.Text = "Start" Then
-            ' set screen to min size and disable screen anchor
-            minSize = MinimumSize
-            maxSize = MaximumSize
+            ' set screen to min size and disable screen anchor. The limits are saved only when
+            ' there is no bitmap, since a kept bitmap means the size is still locked from the last
+            ' Start.
+            If bmp Is Nothing Then
+                minSize = MinimumSize
+                maxSize = MaximumSize
+            End If
 
             '   This line is necessary to properly set the screen's size
             MinimumSize = Size
             MaximumSize = Size
 
             btnStart.Text = "Stop"
+            ' Clear would take the bitmap away while plotting.
+            btnClear.Enabled = False
 
             sizeX = pb1.Width
             sizeY = pb1.Height
@@ -350,6 +372,7 @@ Public Class ColorScreen
             started = True
         Else
             btnStart.Text = "Start"
+            btnClear.Enabled = True
             started = False
         End If
     End Sub
@@ -358,16 +381,17 @@ Public Class ColorScreen
 
         disposing_ = True
         Try
-            ' bmp is Nothing if Start never ran. The exception is caught, so the size limits and
-            ' position are still reset.
+            ' bmp is Nothing if Start never ran. The exception is caught, so the position is
+            ' still reset, and the size limits, which only a Start has locked, are left alone.
             bmp.Dispose()
+            ' The maximum goes first, as Mono lowers the minimum with it.
+            MaximumSize = maxSize
+            MinimumSize = minSize
             bmp = Nothing
             pb1.Image = Nothing
         Catch ex As Exception
 
         End Try
-        MinimumSize = minSize
-        MaximumSize = maxSize
         posX = 0
         posY = 0
         disposing_ = False

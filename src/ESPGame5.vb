@@ -83,6 +83,10 @@ Public Class ESPGame5
             SerialPort1.DiscardInBuffer()
             'Close
             SerialPort1.Close()
+            ' The form may be shown again, so it is left disconnected.
+            ComOpen = False
+            btnConnect.Enabled = True
+            btnDisconnect.Enabled = False
         End If
 
         ' A user close only hides the form, so this instance can be shown again. Other close
@@ -215,7 +219,12 @@ Public Class ESPGame5
         SerialPort1.Parity = Parity.None
         SerialPort1.StopBits = StopBits.One
         SerialPort1.DataBits = 8
-        SerialPort1.Open()
+        Try
+            SerialPort1.Open()
+        Catch ex As Exception
+            MsgBox(String.Format("Unable to open Serial COM Port: {0}", SerialPort1.PortName), MsgBoxStyle.Exclamation, "Error")
+            Exit Sub
+        End Try
         btnConnect.Enabled = False
         btnDisconnect.Enabled = True
         ComOpen = True
@@ -236,8 +245,8 @@ Public Class ESPGame5
     End Sub
 
     ''' <summary>
-    ''' This event runs on a worker thread, so DoUpdate is queued onto the UI thread. DoUpdate reads
-    ''' readBuffer when it runs, so it uses the latest value, not the one read here.
+    ''' This event runs on a worker thread, so DoUpdate is queued onto the UI thread. Each byte is
+    ''' one number, and it is handed on with DoUpdate, so a later read cannot overwrite it first.
     ''' </summary>
     Private Sub SerialPort1_DataReceived(ByVal sender As Object, ByVal e As System.IO.Ports.SerialDataReceivedEventArgs) Handles SerialPort1.DataReceived
         ' A nonzero count counts as True.
@@ -246,16 +255,21 @@ Public Class ESPGame5
             Dim com1 As Byte()
             ReDim com1(Bytenumber - 1)
             SerialPort1.Read(com1, 0, Bytenumber)
-            readBuffer = BufferToString(com1)
+            For Each b As Byte In com1
+                Dim number As String = BufferToString({b})
 
-
-            If started Then
-                If Me.InvokeRequired Then
-                    Me.BeginInvoke(New EventHandler(AddressOf DoUpdate))
-                Else
-                    DoUpdate(Nothing, e)
+                If started Then
+                    If Me.InvokeRequired Then
+                        Me.BeginInvoke(Sub()
+                                           readBuffer = number
+                                           DoUpdate(Nothing, Nothing)
+                                       End Sub)
+                    Else
+                        readBuffer = number
+                        DoUpdate(Nothing, e)
+                    End If
                 End If
-            End If
+            Next
         End If
     End Sub
 
@@ -311,11 +325,13 @@ Public Class ESPGame5
             Else
                 multiple = chkMultiple.Checked
 
-                ' The current limits are saved so Clear can restore them. The form is then locked
-                ' to its present size, which keeps the anchored pb1 the same size as bmp while
-                ' drawing.
-                minSize = Me.MinimumSize
-                maxSize = Me.MaximumSize
+                ' The current limits are saved so Clear can restore them, unless a kept bmp shows
+                ' they are still locked from the last Start. The form is then locked to its
+                ' present size, which keeps the anchored pb1 the same size as bmp while drawing.
+                If bmp Is Nothing Then
+                    minSize = Me.MinimumSize
+                    maxSize = Me.MaximumSize
+                End If
 
                 Me.MinimumSize = Me.Size
                 Me.MaximumSize = Me.Size
@@ -361,9 +377,12 @@ Public Class ESPGame5
             disposing_ = True
             stage = 1
             ' bmp is Nothing if Clear comes before any Start. That exception is caught, and the
-            ' reset below still runs.
+            ' reset below still runs; the size limits, which only a Start has locked, stay.
             Try
                 bmp.Dispose()
+                ' Restore original size. The maximum goes first, as Mono lowers the minimum with it.
+                Me.MaximumSize = maxSize
+                Me.MinimumSize = minSize
                 bmp = Nothing
                 pb1.Image = Nothing
             Catch ex As Exception
@@ -372,9 +391,6 @@ Public Class ESPGame5
             btnPrntScr.Enabled = False
             btnOptions.Enabled = True
             chkMultiple.Enabled = True
-            ' Restore original size
-            Me.MinimumSize = minSize
-            Me.MaximumSize = maxSize
 
             posX = 0
             posY = Math.Floor(sizeY / 2)

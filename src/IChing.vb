@@ -66,6 +66,10 @@ Public Class IChing
         If comOpen = True Then
             SerialPort1.DiscardInBuffer()
             SerialPort1.Close()
+            ' The form may be shown again, so it is left disconnected.
+            comOpen = False
+            btnConnect.Enabled = True
+            btnDisconnect.Enabled = False
         End If
 
 
@@ -321,7 +325,12 @@ Public Class IChing
         SerialPort1.DataBits = 8
 
         ' Open Serial Port for communications
-        SerialPort1.Open()
+        Try
+            SerialPort1.Open()
+        Catch ex As Exception
+            MsgBox(String.Format("Unable to open Serial COM Port: {0}", SerialPort1.PortName), MsgBoxStyle.Exclamation, "Error")
+            Exit Sub
+        End Try
         ' Reached only if Open did not throw, so the buttons and comOpen reflect an open port.
         btnConnect.Enabled = False
         btnDisconnect.Enabled = True
@@ -346,10 +355,15 @@ Public Class IChing
             Bytenumber = SerialPort1.BytesToRead  ' the number of bytes received in port buffer
             Dim bytes(Bytenumber - 1) As Byte    'created array (of size that equals number of bytes received)
             SerialPort1.Read(bytes, 0, Bytenumber)  ' put bytes in bytes array
-            readBuffer = BufferToString(bytes)  ' convert bytes to string
-            ' DataReceived runs off the UI thread. Invoke runs DoUpdate on the form's thread and
-            ' waits for it to finish.
-            Me.Invoke(New EventHandler(AddressOf DoUpdate)) ' call Update method to update UI
+            For Each b As Byte In bytes
+                Dim number As String = BufferToString({b})  ' convert each byte, one number, to string
+                ' DataReceived runs off the UI thread. BeginInvoke runs DoUpdate on the form's
+                ' thread with this number and does not wait, so a Close there cannot deadlock.
+                Me.BeginInvoke(Sub()
+                                   readBuffer = number
+                                   DoUpdate(Nothing, Nothing)
+                               End Sub) ' call Update method to update UI
+            Next
         End If
     End Sub
 

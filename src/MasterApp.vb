@@ -119,14 +119,8 @@ Public Class MasterApp
         Dim tempBuffer As String = ""
         Dim bytesReceived As Integer = Me.SerialPortMaster.BytesToRead
         Dim tempBytes(bytesReceived - 1) As Byte
-        ' ReDim without Preserve gives rawBuffer a new array on every event; Tally receives the
-        ' array from the latest event only.
-        ReDim rawBuffer(bytesReceived - 1)
         'Retrieve the serial data. The 'tempBytes' parameter will contain the data
         Me.SerialPortMaster.Read(tempBytes, 0, bytesReceived)
-        For i As Integer = 0 To bytesReceived - 1
-            rawBuffer(i) = tempBytes(i)
-        Next
         ' Append the data to the string and then to the textbox
         For Each byt As Byte In tempBytes
             ' Each byte is appended as its decimal text with no separator, so bytes 0 and 57 give
@@ -134,16 +128,22 @@ Public Class MasterApp
             ' string, which is why rawBuffer keeps the bytes.
             tempBuffer &= byt.ToString
         Next
-        Me.readBuffer = tempBuffer
+        ' Each event hands on its own text and bytes (Tally receives this event's array), so an
+        ' event that overlaps it cannot overwrite them before the children are updated.
+        Dim x As EventHandler = Sub()
+                                    Me.readBuffer = tempBuffer
+                                    rawBuffer = tempBytes
+                                    Me.updateChildren()
+                                End Sub
 
         If Me.InvokeRequired = True Then
             'Addresses the 'Cross-thread operation not valid' error
-            Dim x As New EventHandler(AddressOf Me.updateChildren)
             ' DataReceived runs on a secondary thread, so the children are updated on the UI
-            ' thread; Invoke waits until updateChildren has finished.
-            Me.Invoke(x)
+            ' thread. BeginInvoke does not wait for them, so a Close on the UI thread, which waits
+            ' for this thread, cannot deadlock with it.
+            Me.BeginInvoke(x)
         Else
-            Me.updateChildren()
+            x(Nothing, Nothing)
         End If
 
 

@@ -64,6 +64,10 @@ Public Class Ramblings5
         If ComOpen = True Then
             sPort.DiscardInBuffer()
             sPort.Close()
+            ' The form may be shown again, so it is left disconnected.
+            ComOpen = False
+            btnConnect.Enabled = True
+            btnDisconnect.Enabled = False
         End If
         ' A user close only hides the form; other reasons such as application exit or shutdown
         ' still close it. The port is closed in both cases.
@@ -94,13 +98,13 @@ Public Class Ramblings5
                         beforeChar = " "
                         afterChar = ""
                     End If
-                Else
+                ElseIf Int(readBuffer) < wordList.Count Then
                     'word choice method (saves lines of pre-recorded wording to a file and puts them in a list)
                     'With this method, different words can be designated to different numbers,
                     '   then the file can be uploaded to a sd-card which can be read from the microcontroller
                     afterChar = " "
-                    ' The number must be below wordList.Count, otherwise the index throws. Trim
-                    ' drops spaces left around entries by the comma split, e.g. "sun, moon".
+                    ' A number with no word in the list writes nothing. Trim drops spaces left
+                    ' around entries by the comma split, e.g. "sun, moon".
                     rtbReceived.Text += beforeChar + wordList(CType(readBuffer, Integer)).Trim + afterChar  'use the pre-recorded list to output a word corresponding to the number received
                     beforeChar = ""
                 End If
@@ -117,9 +121,14 @@ Public Class Ramblings5
         sPort.Parity = Parity.None
         sPort.StopBits = StopBits.One
         sPort.DataBits = 8
-        ' Open throws if the port is busy or missing. The button states below only change after it
-        ' succeeds.
-        sPort.Open()
+        ' A port that is busy or missing is reported, and the button states below only change
+        ' after Open succeeds.
+        Try
+            sPort.Open()
+        Catch ex As Exception
+            MsgBox(String.Format("Unable to open Serial COM Port: {0}", sPort.PortName), MsgBoxStyle.Exclamation, "Error")
+            Exit Sub
+        End Try
         btnConnect.Enabled = False
         btnDisconnect.Enabled = True
         ComOpen = True
@@ -144,13 +153,18 @@ Public Class Ramblings5
                 Bytenumber = sPort.BytesToRead
                 Dim buffer(Bytenumber - 1) As Byte
                 sPort.Read(buffer, 0, Bytenumber)
-                ' Each byte's decimal value is appended with no separator, so one byte 65 gives
-                ' "65" ('A'), while bytes 6 and 5 arriving in the same read also give "65".
-                readBuffer = BufferToString(buffer)
-                ' DataReceived runs off the UI thread, so the controls are only touched inside
-                ' DoUpdate via Invoke, which waits for DoUpdate to finish before this handler
-                ' continues.
-                Me.Invoke(New EventHandler(AddressOf DoUpdate)) 'invokes the DoUpdate sub.
+                ' Each byte is one number, so bytes 6 and 5 arriving in the same read give "6" and
+                ' then "5", while one byte 65 gives "65" ('A').
+                For Each mByte As Byte In buffer
+                    Dim number As String = BufferToString({mByte})
+                    ' DataReceived runs off the UI thread, so the controls are only touched inside
+                    ' DoUpdate, queued with BeginInvoke together with its number. It does not wait,
+                    ' so a Close on the UI thread cannot deadlock with this handler.
+                    Me.BeginInvoke(Sub()
+                                       readBuffer = number
+                                       DoUpdate(Nothing, Nothing)
+                                   End Sub) 'invokes the DoUpdate sub.
+                Next
             End If
         Else
             ' Bytes that arrive while stopped are thrown away, so stale data isn't shown after

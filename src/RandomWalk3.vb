@@ -71,6 +71,10 @@ Public Class RandomWalk3
             End If
             SerialPort1.DiscardInBuffer()
             SerialPort1.Close()
+            ' The form may be shown again, so it is left disconnected.
+            ComOpen = False
+            btnConnect.Enabled = True
+            btnDisconnect.Enabled = False
         End If
         If e.CloseReason = CloseReason.UserClosing Then
             Me.Hide()
@@ -107,7 +111,12 @@ Public Class RandomWalk3
         SerialPort1.Parity = Parity.None
         SerialPort1.StopBits = StopBits.One
         SerialPort1.DataBits = 8
-        SerialPort1.Open()
+        Try
+            SerialPort1.Open()
+        Catch ex As Exception
+            MsgBox(String.Format("Unable to open Serial COM Port: {0}", SerialPort1.PortName), MsgBoxStyle.Exclamation, "Error")
+            Exit Sub
+        End Try
 
         btnConnect.Enabled = False
         btnDisconnect.Enabled = True
@@ -135,8 +144,9 @@ Public Class RandomWalk3
     End Sub
 
     ''' <summary>
-    ''' Raised on a serial worker thread. Invoke hands the new value to DoUpdate on the UI thread.
-    ''' Each event replaces readBuffer rather than appending to it.
+    ''' Raised on a serial worker thread. BeginInvoke hands each byte, one number, to DoUpdate on the
+    ''' UI thread, where it replaces readBuffer and is reduced before a tick can see it. It does
+    ''' not wait, so a Close on the UI thread cannot deadlock with this thread.
     ''' </summary>
     Private Sub SerialPort1_DataReceived(sender As Object, e As System.IO.Ports.SerialDataReceivedEventArgs) Handles SerialPort1.DataReceived
         If SerialPort1.BytesToRead = 0 Then
@@ -147,9 +157,14 @@ Public Class RandomWalk3
         Dim bytes(Bytenumber - 1) As Byte
         SerialPort1.Read(bytes, 0, Bytenumber)
 
-        readBuffer = BufferToString(bytes)
+        For Each b As Byte In bytes
+            Dim number As String = BufferToString({b})
 
-        Invoke(New EventHandler(AddressOf DoUpdate))
+            BeginInvoke(Sub()
+                            readBuffer = number
+                            DoUpdate(Nothing, Nothing)
+                        End Sub)
+        Next
     End Sub
     ''' <summary>
     ''' Joins the decimal text of each byte, so the bytes {1, 2} give "12" and the byte 49 gives
@@ -272,6 +287,7 @@ Public Class RandomWalk3
             Using g As Graphics = Graphics.FromImage(bmp)
                 g.DrawLine(newPen, x1, y1, posX, posY)
             End Using
+            newPen.Dispose()
             pb1.Image = bmp
 
         End If
@@ -296,8 +312,12 @@ Public Class RandomWalk3
     ''' </summary>
     Private Sub btnStart_Click(sender As System.Object, e As System.EventArgs) Handles btnStart.Click
         If btnStart.Text = "Start" Then
-            minSize = Me.MinimumSize
-            maxSize = Me.MaximumSize
+            ' A kept bitmap means the size is still locked from the last Start, so the limits are
+            ' saved only when there is none.
+            If bmp Is Nothing Then
+                minSize = Me.MinimumSize
+                maxSize = Me.MaximumSize
+            End If
             Me.MinimumSize = Me.Size
             Me.MaximumSize = Me.Size
 
@@ -328,8 +348,13 @@ Public Class RandomWalk3
     ''' </summary>
     Private Sub btnClear_Click(sender As System.Object, e As System.EventArgs) Handles btnClear.Click
             disposing_ = True
+            ' bmp is Nothing if Start never ran; the size limits, which only a Start has locked,
+            ' are then left alone.
             Try
                 bmp.Dispose()
+                ' The maximum goes first, as Mono lowers the minimum with it.
+                Me.MaximumSize = maxSize
+                Me.MinimumSize = minSize
                 bmp = Nothing
                 pb1.Image = Nothing
             Catch ex As Exception
@@ -338,8 +363,6 @@ Public Class RandomWalk3
             
             posX = 0
             posY = 0
-            Me.MinimumSize = minSize
-            Me.MaximumSize = maxSize
             drawn = False
             disposing_ = False
     End Sub

@@ -14,6 +14,9 @@ Public Class Tally
         If comOpen = True Then
             SerialPort1.DiscardInBuffer()
             SerialPort1.Close()
+            ' The form may be shown again, so it is left disconnected.
+            btnConnect.Enabled = True
+            btnDisconnect.Enabled = False
         End If
         ' With comOpen False, DataReceived drops anything that still arrives.
         comOpen = False
@@ -145,10 +148,14 @@ Public Class Tally
             ReDim byteReceived(Bytenumber - 1)
 
             SerialPort1.Read(byteReceived, 0, Bytenumber)
-            readBuffer = BufferToString(byteReceived)
-            ' Invoke blocks until DoUpdate finishes on the UI thread, so the shared readBuffer
-            ' cannot be overwritten by the next read before it is tallied and shown.
-            Me.Invoke(New EventHandler(AddressOf Me.DoUpdate))
+            Dim received As String = BufferToString(byteReceived)
+            ' The text is handed on with DoUpdate, so the next read cannot overwrite it before it
+            ' is tallied and shown. BeginInvoke does not wait for the UI thread, so a Close there
+            ' cannot deadlock with this thread.
+            Me.BeginInvoke(Sub()
+                               readBuffer = received
+                               Me.DoUpdate(Nothing, Nothing)
+                           End Sub)
         Catch ex As Exception
             ' Ignore
         End Try
@@ -186,7 +193,12 @@ Public Class Tally
         SerialPort1.Parity = IO.Ports.Parity.None
         SerialPort1.StopBits = IO.Ports.StopBits.One
         SerialPort1.DataBits = 8
-        SerialPort1.Open()
+        Try
+            SerialPort1.Open()
+        Catch ex As Exception
+            MsgBox(String.Format("Unable to open Serial COM Port: {0}", SerialPort1.PortName), MsgBoxStyle.Exclamation, "Error")
+            Exit Sub
+        End Try
         btnConnect.Enabled = False
         btnDisconnect.Enabled = True
 
@@ -234,7 +246,8 @@ Public Class Tally
 
                 Dim bm As String = ""
 
-                If s2.Trim() = "" Then Continue For
+                ' Blank chunks and words, such as a header, are skipped.
+                If Not IsNumeric(s2) Then Continue For
 
                 bm = Convert.ToString(CInt(s2), 2)
 
@@ -294,21 +307,21 @@ Public Class Tally
             .Filter = "Excel (*.csv)|*.csv|All Files (*.*)|*.*"
             If .ShowDialog() = Windows.Forms.DialogResult.OK Then
                 outFilename = .FileName
-                Using writer As New System.IO.StreamWriter(outFilename)
-                    Try
+                Try
+                    Using writer As New System.IO.StreamWriter(outFilename)
                         writer.WriteLine("number,count")
                         ' Always writes 128 rows whatever range is selected. Row n holds the count
                         ' for value n, and values above 128 are not written.
                         For i As Integer = 1 To 128
                             writer.WriteLine(i.ToString() + "," + d(i - 1).ToString())
                         Next
-                        ' This is reached only when every row was written, so the message below
-                        ' tells success from failure.
-                        writeAttempt = True
-                    Catch ex As Exception
-                        errMessage = ex.Message
-                    End Try
-                End Using
+                    End Using
+                    ' This is reached only when every row was written and flushed, so the message
+                    ' below tells success from failure.
+                    writeAttempt = True
+                Catch ex As Exception
+                    errMessage = ex.Message
+                End Try
                 If writeAttempt = True Then
                     MsgBox("Results written to following file: " & vbNewLine & vbNewLine & outFilename, MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Success")
                 Else
@@ -330,14 +343,14 @@ Public Class Tally
             .Filter = "Excel (*.csv)|*.csv|All Files (*.*)|*.*"
             If .ShowDialog() = Windows.Forms.DialogResult.OK Then
                 outFilename = .FileName
-                Using writer As New System.IO.StreamWriter(outFilename)
-                    Try
+                Try
+                    Using writer As New System.IO.StreamWriter(outFilename)
                         Dim tmpResultString As New System.Text.StringBuilder
                         ' Each chunk shown in txtInput becomes one CSV row. Trim removes any CR,
                         ' and the spaces become commas, so "12 200 7 " is written as "12,200,7".
                         Dim inputLines() As String = txtInput.Text.Split(vbLf)
                         For lineIdx As Long = 0 To inputLines.GetUpperBound(0)
-                            Dim lineStr As String = Trim(inputLines(lineIdx))
+                            Dim lineStr As String = inputLines(lineIdx).Trim()
                             If lineStr = "" Then Continue For
                             tmpResultString.Clear()
                             Dim numbers() As String = lineStr.Split(" ")
@@ -352,11 +365,11 @@ Public Class Tally
                                 writer.WriteLine(tmpResultString.ToString())
                             End If
                         Next
-                        writeAttempt = True
-                    Catch ex As Exception
-                        errMessage = ex.Message
-                    End Try
-                End Using
+                    End Using
+                    writeAttempt = True
+                Catch ex As Exception
+                    errMessage = ex.Message
+                End Try
                 If writeAttempt = True Then
                     MsgBox("Raw Input Data written to following file: " & vbNewLine & vbNewLine & outFilename, MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Success")
                 Else

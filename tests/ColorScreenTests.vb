@@ -14,9 +14,13 @@ Public Class ColorScreenTests
                    screen.InputFromMasterComPort("016")
                    Assert.Equal({Color.Black.ToArgb(), Color.White.ToArgb(), screen.numToColor(16).ToArgb(), Color.White.ToArgb()},
                                 {pixel(0), pixel(1), pixel(2), pixel(3)})
+                   ' Clear is refused while plotting, so the next number still paints.
+                   screen.btnClear.PerformClick()
+                   screen.InputFromMasterComPort("01")
+                   Assert.Equal(Color.Black.ToArgb(), pixel(3))
                    screen.btnStart.PerformClick()
                    screen.InputFromMasterComPort("01")
-                   Assert.Equal(Color.White.ToArgb(), pixel(3))
+                   Assert.Equal(Color.White.ToArgb(), pixel(4))
                    screen.btnClear.PerformClick()
                    Assert.Null(screen.pb1.Image)
                End Sub)

@@ -68,6 +68,8 @@ Public Class RamblingsTests
                        ramblings.rbWords.Checked = True
                        ramblings.btnStart.PerformClick()
                        ramblings.InputFromMasterComPort("02")
+                       ' The list has no fourth word, so 4 writes nothing.
+                       ramblings.InputFromMasterComPort("04")
                        Assert.Equal("moon ", ramblings.rtbReceived.Text)
                    End Sub)
         Finally

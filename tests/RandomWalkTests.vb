@@ -5,6 +5,7 @@ Public Class RandomWalkTests
                    Dim walk = MyProject.Forms.RandomWalk3
                    walk.Show()
                    walk.numStep.Value = 10
+                   Dim limits = {walk.MinimumSize, walk.MaximumSize}
                    walk.btnStart.PerformClick()
                    Dim centre = New Point(CInt(walk.pb1.Width / 2), CInt(walk.pb1.Height / 2))
                    Dim black = Color.Black.ToArgb()
@@ -26,8 +27,12 @@ Public Class RandomWalkTests
                    End Using
                    IO.File.Delete(file)
 
+                   ' After a second Start and Stop, Clear still gives back the size limits of before.
+                   walk.btnStart.PerformClick()
+                   walk.btnStart.PerformClick()
                    walk.btnClear.PerformClick()
                    Assert.Null(walk.pb1.Image)
+                   Assert.Equal(limits, {walk.MinimumSize, walk.MaximumSize})
                End Sub)
     End Sub
 End Class

@@ -32,6 +32,8 @@ Public Class TallyTests
                    tally.chkEnableTally.Checked = True
                    tally.InputFromMasterComPort("012", {12, 200, 7})
                    tally.InputFromMasterComPort("03", {0, 3})
+                   ' On Windows the input's lines end in CR LF.
+                   tally.txtInput.Text = String.Join(vbCrLf, tally.txtInput.Lines)
                    Dim results = TempFile(".csv")
                    Dim raw = TempFile(".csv")
                    Dim messages = Dialogs.Answer(Sub() tally.btnSaveResults.PerformClick(), fileNames:={results})
@@ -46,6 +48,11 @@ Public Class TallyTests
                    Assert.Equal({"12,200,7", "0,3"}, IO.File.ReadAllLines(raw))
                    IO.File.Delete(results)
                    IO.File.Delete(raw)
+                   ' A file that can't be written is reported.
+                   For Each save In {tally.btnSaveResults, tally.btnSaveInput}
+                       messages = Dialogs.Answer(Sub() save.PerformClick(), fileNames:={"/sys/zenbetor.csv"})
+                       Assert.StartsWith("Error while writing to following file:", Assert.Single(messages))
+                   Next
                End Sub)
     End Sub
 
