@@ -130,8 +130,6 @@ Public Class ESPGame5
                 ElseIf multiple = True And stage < 8 Then
                     posX = 0
                     posY = Math.Floor(sizeY / 2)
-                    Using gr As Graphics = Graphics.FromImage(bmp)
-                    End Using
                     stage += 1
                 Else
                     ' Text is "Stop" here, so this goes through the stop branch of btnStart_Click.
@@ -279,11 +277,11 @@ Public Class ESPGame5
     ''' </summary>
     Private Function BufferToString(ByVal bytes As Byte()) As String
         '______________________This function converts the buffer contents in a readable string
-        Dim test2 As String = ""
+        Dim result As String = ""
         For Each b As Byte In bytes
-            test2 = test2 & b.ToString
+            result = result & b.ToString
         Next
-        Return test2
+        Return result
     End Function
 
     Private Sub cmbPort_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbPort.SelectedIndexChanged

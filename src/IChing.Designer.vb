@@ -38,7 +38,7 @@ Partial Class IChing
         Me.pb2 = New System.Windows.Forms.PictureBox()
         Me.pb1 = New System.Windows.Forms.PictureBox()
         Me.GroupBox1 = New System.Windows.Forms.GroupBox()
-        Me.btnQuit = New System.Windows.Forms.Button()
+        Me.btnViewInterpretation = New System.Windows.Forms.Button()
         Me.Label2 = New System.Windows.Forms.Label()
         Me.Label3 = New System.Windows.Forms.Label()
         Me.cmbBaud = New System.Windows.Forms.ComboBox()
@@ -198,15 +198,15 @@ Partial Class IChing
         Me.GroupBox1.TabStop = False
         Me.GroupBox1.Text = "Hexagram"
         '
-        'btnQuit
+        'btnViewInterpretation
         '
-        Me.btnQuit.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
-        Me.btnQuit.Location = New System.Drawing.Point(156, 358)
-        Me.btnQuit.Name = "btnQuit"
-        Me.btnQuit.Size = New System.Drawing.Size(112, 43)
-        Me.btnQuit.TabIndex = 1
-        Me.btnQuit.Text = "View Interpretation"
-        Me.btnQuit.UseVisualStyleBackColor = True
+        Me.btnViewInterpretation.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.btnViewInterpretation.Location = New System.Drawing.Point(156, 358)
+        Me.btnViewInterpretation.Name = "btnViewInterpretation"
+        Me.btnViewInterpretation.Size = New System.Drawing.Size(112, 43)
+        Me.btnViewInterpretation.TabIndex = 1
+        Me.btnViewInterpretation.Text = "View Interpretation"
+        Me.btnViewInterpretation.UseVisualStyleBackColor = True
         '
         'Label2
         '
@@ -329,7 +329,7 @@ Partial Class IChing
         Me.Controls.Add(Me.btnConnect)
         Me.Controls.Add(Me.Label1)
         Me.Controls.Add(Me.btnStart)
-        Me.Controls.Add(Me.btnQuit)
+        Me.Controls.Add(Me.btnViewInterpretation)
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
         Me.MinimumSize = New System.Drawing.Size(315, 459)
         Me.Name = "IChing"
@@ -363,7 +363,7 @@ Partial Class IChing
     Friend WithEvents pb2 As System.Windows.Forms.PictureBox
     Friend WithEvents pb1 As System.Windows.Forms.PictureBox
     Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
-    Friend WithEvents btnQuit As System.Windows.Forms.Button
+    Friend WithEvents btnViewInterpretation As System.Windows.Forms.Button
     Friend WithEvents Label2 As System.Windows.Forms.Label
     Friend WithEvents Label3 As System.Windows.Forms.Label
     Friend WithEvents cmbBaud As System.Windows.Forms.ComboBox

@@ -433,7 +433,7 @@ Public Class IChing
         lblBasic.Text = "Basic Meaning: -/-"
         cmbNumberRange.Enabled = True
     End Sub
-    Private Sub BtnQuit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnQuit.Click
+    Private Sub btnViewInterpretation_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnViewInterpretation.Click
         ' Send the interpretation form to the
         ' front.
         frmInterpretation.Visible = True

@@ -80,7 +80,7 @@ Public Class Ramblings5
 
     Public Sub DoUpdate(ByVal sender As Object, ByVal e As System.EventArgs)
         'The DoUpdate Sub is forced into the UI thread by the method
-        '"SerialPort_DataReceived" this is where the string gets written to the
+        '"sPort_DataReceived" this is where the string gets written to the
         'suitable control (In this case, rtbReceived)
         If IsNumeric(readBuffer) AndAlso started = True Then
             'ignore any number above 128 (unrecognizable character)
@@ -146,7 +146,7 @@ Public Class Ramblings5
         ComOpen = False
     End Sub
 
-    Private Sub SerialPort1_DataReceived(ByVal sender As Object, ByVal e As System.IO.Ports.SerialDataReceivedEventArgs) Handles sPort.DataReceived
+    Private Sub sPort_DataReceived(ByVal sender As Object, ByVal e As System.IO.Ports.SerialDataReceivedEventArgs) Handles sPort.DataReceived
         'reads the data sent from the user interface (only when the Start button is pressed by the user)
         If started = True Then
             If sPort.BytesToRead <> 0 Then
@@ -233,7 +233,7 @@ Public Class Ramblings5
         btnStart.Location = New Point(Me.Width \ 2 - btnPrntScr.Width \ 2 - 120, ReceivedData.Bottom + 10)
         ' With Width 387 and btnPrntScr.Width 85 this gives x = 193 - 42 - 10 = 141, and btnStart
         ' sits 110 px further left at 31.
-        btnPrntScr.Location = New Point(Me.Width \ 2 - btnPrntScr.Width \ 2 + -10, ReceivedData.Bottom + 10)
+        btnPrntScr.Location = New Point(Me.Width \ 2 - btnPrntScr.Width \ 2 - 10, ReceivedData.Bottom + 10)
 
     End Sub
 

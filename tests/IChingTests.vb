@@ -87,7 +87,7 @@ Public Class IChingTests
                    Assert.False(MyProject.Forms.frmInterpretation.Visible)
                    master.Button6.PerformClick()
                    Assert.True(MyProject.Forms.frmInterpretation.Visible)
-                   iching.btnQuit.PerformClick()
+                   iching.btnViewInterpretation.PerformClick()
                    Assert.True(MyProject.Forms.frmInterpretation.Visible)
                End Sub)
     End Sub
